@@ -214,4 +214,12 @@ Module AcquireMod
 
     End Sub
 
+    '--************************************************************************************--
+    'this subroutine starts the program: it opens the main form
+    Public Sub Main()
+        ' ShowDialog, not Application.Run: Exit can close the form inside RunBtn_Click's DoEvents, and under Mono that DoEvents drops the quit message that Application.Run waits for.
+        Dim MainForm As New Acquire
+        MainForm.ShowDialog()
+    End Sub
+
 End Module
