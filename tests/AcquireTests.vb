@@ -29,8 +29,10 @@ Public Class AcquireTests
         Dim Ticker As New Timer With {.Interval = 20}
         AddHandler Ticker.Tick,
             Sub()
-                Shown = Application.OpenForms.OfType(Of Acquire.Acquire)().FirstOrDefault()
-                If Shown IsNot Nothing AndAlso Done < Steps.Length AndAlso Steps(Done)(Shown) Then Done += 1
+                Dim Form = Application.OpenForms.OfType(Of Acquire.Acquire)().FirstOrDefault()
+                If Form Is Nothing OrElse Done = Steps.Length Then Return
+                Shown = Form
+                If Steps(Done)(Form) Then Done += 1
             End Sub
         Ticker.Start()
         GetType(Acquire.Acquire).Assembly.EntryPoint.Invoke(Nothing, Nothing)
