@@ -89,7 +89,7 @@ int ParXchReadData(int Handle, int *Values, int Nvalues, int *SrError)
 	long long come, n, i;
 	int c;
 	struct timespec wait;
-	double late;
+	double elapsed, late;
 
 	if (!is_open(Handle)) {
 		*SrError = PARXCH_ERROR_DRIVER_NOT_OPEN;
@@ -99,8 +99,8 @@ int ParXchReadData(int Handle, int *Values, int Nvalues, int *SrError)
 	if (!board[Handle].running)
 		return 0;
 	/* sample n has come once n + 1 sample periods have passed since Start */
-	while ((come = (long long)((now() - board[Handle].start) * board[Handle].sps)) <= board[Handle].read) {
-		late = (board[Handle].read + 1) / board[Handle].sps - (now() - board[Handle].start);
+	while ((come = (long long)((elapsed = now() - board[Handle].start) * board[Handle].sps)) <= board[Handle].read) {
+		late = (board[Handle].read + 1) / board[Handle].sps - elapsed;
 		if (late > 0) {
 			wait.tv_sec = (time_t)late;
 			wait.tv_nsec = (long)((late - wait.tv_sec) * 1e9);

@@ -58,6 +58,10 @@ Public Class AcquireTests
         Return File.ReadAllBytes(Path.Combine(Folder, "DEMO.HDR"))
     End Function
 
+    Private Function OutFiles() As String()
+        Return Directory.GetFiles(Folder, "*.OUT").Select(AddressOf Path.GetFileName).OrderBy(Function(N) N).ToArray()
+    End Function
+
     <Fact>
     Public Sub StartShowsTheFormAndExitClosesIt()
         Dim Form = RunProgram(Function(F) Click(F.ExitBtn))
@@ -79,7 +83,7 @@ Public Class AcquireTests
         RunProgram(Function(F) Click(F.RunBtn),
                    Function(F)
                        If F.FileNumTxt.Text <> " 1" Then Return False
-                       Written = Directory.GetFiles(Folder, "*.OUT").Select(AddressOf Path.GetFileName).OrderBy(Function(N) N).ToArray()
+                       Written = OutFiles()
                        Return Click(F.ExitBtn)
                    End Function)
 
@@ -132,7 +136,7 @@ Public Class AcquireTests
                    End Function,
                    Function(F)
                        If F.FileNumTxt.Text <> " 0" Then Return False
-                       Again = Directory.GetFiles(Folder, "*.OUT").Select(AddressOf Path.GetFileName).ToArray()
+                       Again = OutFiles()
                        Return Click(F.ExitBtn)
                    End Function)
 
