@@ -29,7 +29,7 @@ Public Class Acquire
 		ModelNameLst.Items.Add("PAR8CH")
 		ModelNameLst.SetSelected(0, True)
 		
-		DemoState = 0
+		DemoState = DEMO_STOPPED
 		
 		StopBtn.Enabled = False
 		
@@ -63,25 +63,25 @@ Public Class Acquire
 		' These indexes follow the list order set in Acquire_Load; index 0, DEFAULT, asks the
 		' driver for its model.
 		If XchSelection = 1 Then
-			XchModel = 1
+			XchModel = PARXCH_MODEL_PAR1CH
 		ElseIf XchSelection = 2 Then 
-			XchModel = 4
+			XchModel = PARXCH_MODEL_PAR4CH
 		ElseIf XchSelection = 3 Then 
-			XchModel = 8
+			XchModel = PARXCH_MODEL_PAR8CH
 		Else
 			XchModel = ParXchGetDefaultModel(DriverName)
 		End If
 		
 		' Get Parameters From Model.
 		' --------------------------
-		If XchModel = 1 Then 
-			ParXchAnalogChannels = 1
+		If XchModel = PARXCH_MODEL_PAR1CH Then 
+			ParXchAnalogChannels = PAR1CH_ANALOG_CHANNELS
 			ModelName = "PAR1CH"
-		ElseIf XchModel = 4 Then 
-			ParXchAnalogChannels = 4
+		ElseIf XchModel = PARXCH_MODEL_PAR4CH Then 
+			ParXchAnalogChannels = PAR4CH_ANALOG_CHANNELS
 			ModelName = "PAR4CH"
-		ElseIf XchModel = 8 Then 
-			ParXchAnalogChannels = 8
+		ElseIf XchModel = PARXCH_MODEL_PAR8CH Then 
+			ParXchAnalogChannels = PAR8CH_ANALOG_CHANNELS
 			ModelName = "PAR8CH"
 		Else
 			MsgWords = "Unknown Xch Model # " & Str(XchModel) & vbCrLf
@@ -90,16 +90,16 @@ Public Class Acquire
 			Exit Sub
 		End If
 		If PortModeOptBpp.Checked = True Then
-			PortMode = 0
+			PortMode = PARXCH_PORT_MODE_BPP
 		ElseIf PortModeOptEpp.Checked = True Then 
-			PortMode = 1
+			PortMode = PARXCH_PORT_MODE_EPP
 		ElseIf PortModeOptEcpBpp.Checked = True Then 
-			PortMode = 2
+			PortMode = PARXCH_PORT_MODE_ECP_BPP
 		ElseIf PortModeOptEcpEpp.Checked = True Then 
-			PortMode = 3
+			PortMode = PARXCH_PORT_MODE_ECP_EPP
 		Else
 			' This fallback matches the ECP/BPP option that the designer checks by default.
-			PortMode = 2
+			PortMode = PARXCH_PORT_MODE_ECP_BPP
 		End If
 		
 		' Disable Controls.
@@ -127,16 +127,16 @@ Public Class Acquire
 		
 		' Init Parameters for ParXchFullOpen. Must match hardware.
 		' --------------------------------------------------------
-		Xch0Address = 0
-		Xch0Irq = 0
-		MaxFileSizeMb = 100
+		Xch0Address = PARXCH_DF_SIGNED
+		Xch0Irq = PARXCH_GAIN_1
+		MaxFileSizeMb = PARXCH_SPS_DEFAULT
 		
 		' Open ParXch Device.
 		' -------------------
-		ParXchHandle = ParXchFullOpen(DriverName, XchModel, PortMode, Xch0Address, Xch0Irq, 4, 3124, 1, -1, EpbGuessRtnCode, ParXchErrorCode)
-		' A handle of -1 means the open failed; the error code then selects the text from
-		' PARXCH_ERROR_MSG.
-		If ParXchHandle = -1 Then
+		ParXchHandle = ParXchFullOpen(DriverName, XchModel, PortMode, Xch0Address, Xch0Irq, PARXCH_TURBO_16, PARXCH_DECIMATION_100Hz_T16, PARXCH_EXTRADECIMATION_MIN, PARXCH_UNUSED, EpbGuessRtnCode, ParXchErrorCode)
+		' A handle of PARXCH_BAD_DEVHANDLE means the open failed; the error code then selects the
+		' text from PARXCH_ERROR_MSG.
+		If ParXchHandle = PARXCH_BAD_DEVHANDLE Then
 			MsgWords = "Could not initialize " & ModelName & " board" & vbCrLf
 			MsgWords = MsgWords & "Error is " & Str(ParXchErrorCode) & vbCrLf
 			MsgWords = MsgWords & PARXCH_ERROR_MSG(ParXchErrorCode)
@@ -161,12 +161,12 @@ Public Class Acquire
 		' ----------------------------
 		StopBtn.Enabled = True
 		RunBtn.Enabled = False
-		DemoState = 1
+		DemoState = DEMO_RUNNING
 		ParXchStart(ParXchHandle)
 		
 		' Loop here until aborted by user or system error.
 		' ------------------------------------------------
-		Do While DemoState = 1
+		Do While DemoState = DEMO_RUNNING
 			
 			' Read the data array, until it is full or the user stops.
 			' --------------------------------------------------------
@@ -180,7 +180,7 @@ Public Class Acquire
 				SamplesRead = ParXchReadData(ParXchHandle, DataArray(ArrayIndex), SamplesLeft, ParXchErrorCode)
 				SamplesLeft = SamplesLeft - SamplesRead
 				ArrayIndex = ArrayIndex + SamplesRead
-				If ParXchErrorCode <> 0 Then
+				If ParXchErrorCode <> PARXCH_ERROR_NONE Then
 					MsgWords = "Read Data Error: "
 					MsgWords = MsgWords & PARXCH_ERROR_MSG(ParXchErrorCode)
 					MsgResponse = MsgBox(MsgWords, MsgBoxStyle.OkOnly, "ERR_READ")
@@ -193,7 +193,7 @@ Public Class Acquire
 				' DoEvents lets a Stop or Exit click run while this loop is active; the DemoState
 				' check below is what ends the block early.
 				System.Windows.Forms.Application.DoEvents()
-				If DemoState <> 1 Then Done = 1
+				If DemoState <> DEMO_RUNNING Then Done = 1
 			Loop
 			
 			' Write the data array to mass storage.
@@ -210,14 +210,14 @@ Public Class Acquire
 	End Sub
 	
 	''' <summary>
-	''' Runs while RunBtn_Click is still active inside DoEvents; setting DemoState to 0 is what ends
-	''' its read loops.
+	''' Runs while RunBtn_Click is still active inside DoEvents; setting DemoState to DEMO_STOPPED is
+	''' what ends its read loops.
 	''' </summary>
 	Private Sub StopBtn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles StopBtn.Click
 		' Abort Acquisition. This routine is called by ExitBtn_Click, so don't end!
 		' -------------------------------------------------------------------------
 		ParXchStop(ParXchHandle)
-		DemoState = 0
+		DemoState = DEMO_STOPPED
 		RunBtn.Enabled = True
 		StopBtn.Enabled = False
 		ParXchClose(ParXchHandle)
@@ -244,7 +244,7 @@ Public Class Acquire
 	Private Sub ExitBtn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ExitBtn.Click
 		' Only stop when running, so ParXchStop and ParXchClose are not called with a handle that
 		' was never opened or is already closed.
-		If DemoState = 1 Then
+		If DemoState = DEMO_RUNNING Then
 			StopBtn_Click(StopBtn, New System.EventArgs())
 		End If
 		Me.Close()

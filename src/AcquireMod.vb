@@ -110,7 +110,7 @@ Module AcquireMod
         HDR.WordSize = 4
 
         '1 = BINARY  2 = INTEL 1's comp  3 = INTEL 2's comp for integers
-        If DataFormat = 1 Then
+        If DataFormat = PARXCH_DF_OFFSET Then
             HDR.DataCoding = 0
         Else
             HDR.DataCoding = 1
