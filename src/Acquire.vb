@@ -44,17 +44,17 @@ Public Class Acquire
 	' MAIN LOOP
 	' --------------------------------------------------------------------------
 	Private Sub RunBtn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RunBtn.Click
-		Dim EpbGuessRtnCode As Integer
+		Dim Ads1210CrValue As Integer
 		Dim ParXchErrorCode As Integer
 		Dim Done As Short
 		Dim XchSelection As Integer
-		Dim Xch0Address As Integer
-		Dim Xch0Irq As Integer
+		Dim DataFormat As Integer
+		Dim GainLog As Integer
 		Dim ArrayIndex As Integer
 		Dim SamplesRead As Integer
 		Dim SamplesLeft As Integer
 		Dim SamplesPerChannel As Integer
-		Dim MaxFileSizeMb As Double
+		Dim SampleRate As Double
 		
 		' Get Parameters From Controls.
 		' -----------------------------
@@ -127,13 +127,13 @@ Public Class Acquire
 		
 		' Init Parameters for ParXchFullOpen. Must match hardware.
 		' --------------------------------------------------------
-		Xch0Address = PARXCH_DF_SIGNED
-		Xch0Irq = PARXCH_GAIN_1
-		MaxFileSizeMb = PARXCH_SPS_DEFAULT
+		DataFormat = PARXCH_DF_SIGNED
+		GainLog = PARXCH_GAIN_1
+		SampleRate = PARXCH_SPS_DEFAULT
 		
 		' Open ParXch Device.
 		' -------------------
-		ParXchHandle = ParXchFullOpen(DriverName, XchModel, PortMode, Xch0Address, Xch0Irq, PARXCH_TURBO_16, PARXCH_DECIMATION_100Hz_T16, PARXCH_EXTRADECIMATION_MIN, PARXCH_UNUSED, EpbGuessRtnCode, ParXchErrorCode)
+		ParXchHandle = ParXchFullOpen(DriverName, XchModel, PortMode, DataFormat, GainLog, PARXCH_TURBO_16, PARXCH_DECIMATION_100Hz_T16, PARXCH_EXTRADECIMATION_MIN, PARXCH_UNUSED, Ads1210CrValue, ParXchErrorCode)
 		' A handle of PARXCH_BAD_DEVHANDLE means the open failed; the error code then selects the
 		' text from PARXCH_ERROR_MSG.
 		If ParXchHandle = PARXCH_BAD_DEVHANDLE Then
@@ -155,7 +155,7 @@ Public Class Acquire
 		
 		' Write Data File Header.
 		' -----------------------
-		Write_Header(ParXchAnalogChannels, SamplesPerChannel, Xch0Address, MaxFileSizeMb, Xch0Irq)
+		Write_Header(ParXchAnalogChannels, SamplesPerChannel, DataFormat, SampleRate, GainLog)
 		
 		' Start the ParXch Device Card
 		' ----------------------------
