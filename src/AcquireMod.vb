@@ -80,7 +80,6 @@ Module AcquireMod
         Dim HdrFNum As Short    'file number of header file
         Dim HdrFName As String  'name of header file
         Dim Channel As Short
-        Dim FileNumArray(0) As Integer
 
         ' This must run before the Id and Title bytes are set, because a new structure holds
         ' no arrays. It also gives fresh zeroed arrays on every call, so unused channel slots
@@ -164,10 +163,9 @@ Module AcquireMod
             Err.Clear()
         End If
 
-        FileNumArray(0) = HdrFNum
         ' Passing the number closes only this file; FileClose with no arguments would close
         ' every open file.
-        FileClose(FileNumArray) 'close the header file
+        FileClose(HdrFNum) 'close the header file
     End Sub
 
     '--************************************************************************************--
@@ -179,7 +177,6 @@ Module AcquireMod
         ' leading space before positive numbers, which Trim strips. FileNum must stay below
         ' 100000000, or the padding count goes negative.
         Dim OutFName As String  'file name of .OUT file
-        Dim FileNumArray(0) As Integer
 
         'File name should be of the form 00001023.out, 00000051.out, etc.
         '                  01234567
@@ -205,8 +202,7 @@ Module AcquireMod
             Err.Clear()
         End If
 
-        FileNumArray(0) = OutFNum
-        FileClose(FileNumArray) 'close it
+        FileClose(OutFNum) 'close it
 
         ' FileNum is advanced only after the close, so it names the file the next call will
         ' create.
